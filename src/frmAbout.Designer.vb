@@ -1,0 +1,99 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmAbout
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.lblAbout = New System.Windows.Forms.Label
+        Me.TS1 = New System.Windows.Forms.ToolStrip
+        Me.btnOK = New System.Windows.Forms.ToolStripButton
+        Me.GroupBox1.SuspendLayout()
+        Me.TS1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.lblAbout)
+        Me.GroupBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.GroupBox1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(317, 124)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabStop = False
+        '
+        'lblAbout
+        '
+        Me.lblAbout.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblAbout.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAbout.Location = New System.Drawing.Point(3, 16)
+        Me.lblAbout.Name = "lblAbout"
+        Me.lblAbout.Size = New System.Drawing.Size(311, 105)
+        Me.lblAbout.TabIndex = 0
+        Me.lblAbout.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'TS1
+        '
+        Me.TS1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.TS1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.TS1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnOK})
+        Me.TS1.Location = New System.Drawing.Point(0, 124)
+        Me.TS1.MinimumSize = New System.Drawing.Size(0, 40)
+        Me.TS1.Name = "TS1"
+        Me.TS1.Size = New System.Drawing.Size(317, 40)
+        Me.TS1.Stretch = True
+        Me.TS1.TabIndex = 1
+        '
+        'btnOK
+        '
+        Me.btnOK.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnOK.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(50, 37)
+        Me.btnOK.Text = "Accept"
+        '
+        'frmAbout
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.ClientSize = New System.Drawing.Size(317, 164)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.TS1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmAbout"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "About"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.TS1.ResumeLayout(False)
+        Me.TS1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblAbout As System.Windows.Forms.Label
+    Friend WithEvents TS1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnOK As System.Windows.Forms.ToolStripButton
+End Class
