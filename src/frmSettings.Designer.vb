@@ -330,6 +330,9 @@ Partial Class frmSettings
         'NUD1
         '
         Me.NUD1.Location = New System.Drawing.Point(167, 27)
+        ' Mono's TrackBar ignores BeginInit, so its range is set before NUD1's handler copies values into it.
+        Me.TB1.Maximum = 100
+        Me.TB1.Minimum = 15
         Me.NUD1.Minimum = New Decimal(New Integer() {15, 0, 0, 0})
         Me.NUD1.Name = "NUD1"
         Me.NUD1.Size = New System.Drawing.Size(55, 20)
@@ -340,8 +343,6 @@ Partial Class frmSettings
         '
         Me.TB1.AutoSize = False
         Me.TB1.Location = New System.Drawing.Point(6, 19)
-        Me.TB1.Maximum = 100
-        Me.TB1.Minimum = 15
         Me.TB1.Name = "TB1"
         Me.TB1.Size = New System.Drawing.Size(155, 36)
         Me.TB1.TabIndex = 1
