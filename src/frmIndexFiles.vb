@@ -80,7 +80,7 @@ Public Class frmIndexFiles
             dsDst = ReadXMLFile("SIDirs.xml")
             If IsNothing(dsDst) Then
                 DGrid1.DataSource = Nothing
-                DGrid1.Columns.Add("Full path", "FullPath")
+                DGrid1.Columns.Add("FullPath", "Full path")
                 DGrid1.Columns("FullPath").FillWeight = 100
             Else
                 DGrid1.Columns.Clear()
@@ -287,7 +287,7 @@ Public Class frmIndexFiles
             Dim intDGrid As Integer
             For intDGrid = 0 To DGrid1.Rows.Count - 1
                 With DGrid1.Rows.Item(intDGrid)
-                    If .Cells("Fullpath").Value = txtFolder Then
+                    If .Cells("FullPath").Value = txtFolder Then
                         Return intDGrid
                     End If
                 End With

@@ -427,7 +427,7 @@ Public Class frmMain
         DGrid1.Columns.Clear()
         DGrid1.SuspendLayout()
         Dim DGs As New DataTable("Files")
-        DGs.Columns.Add("Fullpath")
+        DGs.Columns.Add("FullPath")
         DGs.Columns.Add("Filename")
         DGs.Columns.Add("Type")
         Dim MaxDisplay As Long = 0
@@ -500,7 +500,7 @@ Public Class frmMain
     Private Sub SizeFilesColumns()
         RebuildFilesColumns()
         DGrid1.Columns("FullPath").Visible = FullPathVisible
-        DGrid1.Columns("Fullpath").FillWeight = 100
+        DGrid1.Columns("FullPath").FillWeight = 100
         DGrid1.Columns("Filename").FillWeight = 100
         DGrid1.Columns("Type").FillWeight = 20
     End Sub

@@ -60,7 +60,7 @@ Module modMain
         Try
             Dim FullToIndex() As String
             Dim dtRez As New DataTable("Files")
-            dtRez.Columns.Add("Fullpath")
+            dtRez.Columns.Add("FullPath")
             dtRez.Columns.Add("Filename")
             dtRez.Columns.Add("Type")
             Dim iLen As Long
