@@ -87,7 +87,8 @@ Partial Class frmcMsgBox
         Me.txtLinkMessage.Name = "txtLinkMessage"
         Me.txtLinkMessage.Size = New System.Drawing.Size(346, 160)
         Me.txtLinkMessage.TabIndex = 0
-        Me.txtLinkMessage.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        ' Mono draws a LinkLabel's lines out of place with any alignment but TopLeft.
+        Me.txtLinkMessage.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'txtMessage
         '
