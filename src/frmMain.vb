@@ -70,6 +70,7 @@ Public Class frmMain
         OpacityLevel = XMLSettings.GetSettings("Program", "Opacity", "1", GetType(Double))
         ' The opacity is floored at 0.2 so the window can never become fully transparent.
         If OpacityLevel < 0.2 Then OpacityLevel = 0.2
+        Me.Opacity = OpacityLevel
 
         AOT = XMLSettings.GetSettings("Program", "AOT", False, GetType(Boolean))
 
@@ -81,8 +82,9 @@ Public Class frmMain
 
         LoadHistory()
         ' The index is loaded into ListOfFiles here but not shown. The grid is filled only by a
-        ' later LoadData(True) or a search.
+        ' later LoadData(True) or a search, or by tmrLoadData when the list is to load on startup.
         LoadData(False)
+        If XMLSettings.GetSettings("Program", "StartupLoadList", False, GetType(Boolean)) Then tmrLoadData.Start()
 
         Me.TopMost = AOT
         ' The CheckedChanged and TextChanged handlers exit while FormLoaded is False. Setting the

@@ -252,6 +252,8 @@ Module modMain
     Public Sub RunInBrowser(ByVal link As String)
         Try
             Dim myProcessStartInfo As New ProcessStartInfo(link)
+            ' Mono's shell execute hands no document or link on to xdg-open, so xdg-open is started itself.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then myProcessStartInfo = New ProcessStartInfo("xdg-open", """" & link & """")
             myProcessStartInfo.UseShellExecute = True
             Process.Start(myProcessStartInfo)
         Catch ex As Exception
@@ -264,6 +266,7 @@ Module modMain
         Dim PSI As ProcessStartInfo
 
         PSI = New ProcessStartInfo(FilePath)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then PSI = New ProcessStartInfo("xdg-open", """" & FilePath & """")
         p.StartInfo = PSI
 
         p.Start()

@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -12,7 +14,53 @@ Public MustInherit Class ProgramFolder
         Directory.SetCurrentDirectory(Folder)
         XMLSettings = New modXMLManager("SISettings.xml")
         AOT = False
+        SAYT = True
     End Sub
+
+    ''' <summary>Writes SIData.xml as indexing does, one row for each path.</summary>
+    Protected Shared Sub WriteIndex(ByVal ParamArray paths As String())
+        Dim dt As New DataTable("Files")
+        dt.Columns.Add("FullPath")
+        dt.Columns.Add("Filename")
+        dt.Columns.Add("Type")
+        For Each p In paths
+            dt.Rows.Add(p, Path.GetFileName(p), Path.GetExtension(p))
+        Next
+        dt.WriteXml("SIData.xml")
+    End Sub
+
+    Protected Shared Function OpenMain() As frmMain
+        Dim m As New frmMain
+        m.Show()
+        Application.DoEvents()
+        Return m
+    End Function
+
+    Protected Shared Function Grid(ByVal m As frmMain) As DataGridView
+        Return CType(m.Controls.Find("DGrid1", True)(0), DataGridView)
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's event as Windows Forms does for a real key or mouse action, e.g.
+    ''' Raise(box, "OnKeyUp", New KeyEventArgs(Keys.Escape)).
+    ''' </summary>
+    Protected Shared Sub Raise(ByVal ctl As Control, ByVal method As String, ByVal args As EventArgs)
+        ctl.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(ctl, {args})
+    End Sub
+
+    ''' <summary>
+    ''' Puts an xdg-open first on PATH that only notes what it is asked to open, one line each, in
+    ''' the returned file.
+    ''' </summary>
+    Protected Function NoteOpenedFiles() As String
+        Dim bin As String = Path.Combine(Folder, "bin")
+        Dim noted As String = Path.Combine(Folder, "opened.txt")
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & noted & """" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return noted
+    End Function
 
     ''' <summary>
     ''' Runs act on the first visible form of type T once it shows, e.g. a modal dialog that the
