@@ -71,6 +71,7 @@ Public Class frmNewFilter
         Try
             cboDescription.Text = "All files"
             cboFilter.Text = "*.*"
+            RealClose = True
             Me.Close()
         Catch ex As Exception
             cMsgBox(ex.Message & vbNewLine & ex.StackTrace, MsgBoxStyle.OkOnly, "", "")

@@ -6,7 +6,13 @@ Public Class LicenceTests
     <Fact>
     Public Sub KeyDownloadRefusedWith404ShowsItInDarkRedAndCloses()
         Dim server = KeyServer.Listen(0)
-        Dim serving As New Threading.Thread(Sub() KeyServer.Serve(server)) With {.IsBackground = True}
+        Dim serving As New Threading.Thread(Sub()
+                                                Try
+                                                    KeyServer.Serve(server)
+                                                Catch ex As Sockets.SocketException
+                                                    ' Stopping the listener ends Serve.
+                                                End Try
+                                            End Sub) With {.IsBackground = True}
         serving.Start()
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(server.LocalEndpoint, IPEndPoint).Port)
         DownloadKeyError = False

@@ -149,6 +149,7 @@ Public Class MainWindowTests
             Raise(Grid(m), "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
             Raise(Grid(m), "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
         End Using
+        PumpUntil(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = 3, 5000)
         Assert.Equal({target, target, target}, File.ReadAllLines(opened))
     End Sub
 

@@ -26,6 +26,7 @@ Public Class MessageBoxTests
                                       End Sub)
             cMsgBox("Get a key", MsgBoxStyle.OkOnly, , "www.key-vendor.example")
         End Using
+        PumpUntil(Function() File.Exists(opened), 5000)
         Assert.Equal({"www.key-vendor.example"}, File.ReadAllLines(opened))
         Assert.Equal("Get a key", copied)
     End Sub

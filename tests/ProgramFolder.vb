@@ -63,20 +63,24 @@ Public MustInherit Class ProgramFolder
     End Function
 
     ''' <summary>
-    ''' Runs act on the first visible form of type T once it shows, e.g. a modal dialog that the
-    ''' next step opens. Disposing the returned timer stops the watch.
+    ''' Runs act on each visible form of type T (with the given title, if one is given) as it
+    ''' shows, e.g. a modal dialog that the next step opens. The act comes through the form's
+    ''' message queue, as a click would, so a close in it ends the dialog's loop. Disposing the
+    ''' returned timer stops the watch.
     ''' </summary>
-    Protected Shared Function OnDialog(Of T As Form)(ByVal act As Action(Of T)) As Timer
+    Protected Shared Function OnDialog(Of T As Form)(ByVal act As Action(Of T), Optional ByVal title As String = Nothing) As Timer
         Dim tmr As New Timer With {.Interval = 50}
+        Dim seen As New List(Of Form)
         AddHandler tmr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If TypeOf f Is T AndAlso f.Visible Then
-                                         tmr.Stop()
-                                         act(CType(f, T))
-                                         Exit For
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                     If TypeOf f Is T AndAlso f.Visible AndAlso (title Is Nothing OrElse f.Text = title) AndAlso Not seen.Contains(f) Then
+                                         seen.Add(f)
+                                         f.BeginInvoke(act, f)
                                      End If
                                  Next
                              End Sub
+        ' Mono attaches a timer only to a thread that already has a message queue.
+        Application.DoEvents()
         tmr.Start()
         Return tmr
     End Function

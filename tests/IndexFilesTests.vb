@@ -1,0 +1,184 @@
+Public Class IndexFilesTests
+    Inherits ProgramFolder
+
+    ''' <summary>Folder d holds a.txt, b.mp3 and sub/c.txt.</summary>
+    Private Function MakeTree() As String
+        Dim d As String = Path.Combine(Folder, "d")
+        Directory.CreateDirectory(Path.Combine(d, "sub"))
+        For Each f In {"a.txt", "b.mp3", Path.Combine("sub", "c.txt")}
+            File.WriteAllText(Path.Combine(d, f), f)
+        Next
+        Return d
+    End Function
+
+    Private Shared Sub WriteLists(ByVal dirs As String(), ByVal filters As String())
+        Dim dt As New DataTable("SIDirs")
+        dt.Columns.Add("FullPath")
+        For Each d In dirs
+            dt.Rows.Add(d)
+        Next
+        dt.WriteXml("SIDirs.xml")
+        dt = New DataTable("SIFilters")
+        dt.Columns.Add("Description")
+        dt.Columns.Add("Filter")
+        For Each f In filters
+            dt.Rows.Add("", f)
+        Next
+        dt.WriteXml("SIFilters.xml")
+    End Sub
+
+    ''' <summary>
+    ''' Opens "Index files" from the main window, runs act on the dialog, closes it and returns the
+    ''' full paths that the main grid then shows.
+    ''' </summary>
+    Private Shared Function FromMain(ByVal act As Action(Of frmIndexFiles)) As String()
+        Using m = OpenMain()
+            Using OnDialog(Of frmIndexFiles)(Sub(f)
+                                                 act(f)
+                                                 f.TSbtnExit.PerformClick()
+                                             End Sub)
+                m.TSbtnIndex.PerformClick()
+            End Using
+            Return Grid(m).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FullPath").Value)).OrderBy(Function(p) p).ToArray()
+        End Using
+    End Function
+
+    Private Shared Function Indexed() As String()
+        Return ReadXMLFile("SIData.xml").Tables("Files").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FullPath") & "|" & r("Filename") & "|" & r("Type"))).OrderBy(Function(p) p).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartIndexingFindsTheFilteredFilesAndTheMainGridShowsThem()
+        Dim d As String = MakeTree()
+        WriteLists({d}, {"*.txt"})
+        Dim status As String = Nothing
+        Dim shown = FromMain(Sub(f)
+                                 f.cbSubfolders.Checked = False
+                                 f.TSbtnIndex.PerformClick()
+                                 status = f.lblFilesIndexed.Text & " " & f.lblStatus.Text
+                             End Sub)
+        Assert.Equal("Files indexed: 1 Status: Indexing finished", status)
+        Assert.Equal({Path.Combine(d, "a.txt") & "|a.txt|.txt"}, Indexed())
+        Assert.Equal({Path.Combine(d, "a.txt")}, shown)
+    End Sub
+
+    <Fact>
+    Public Sub SubfoldersAndAllFilesWidenTheIndex()
+        Dim d As String = MakeTree()
+        WriteLists({d}, {"*.txt"})
+        FromMain(Sub(f) f.TSbtnIndex.PerformClick())
+        Assert.Equal({Path.Combine(d, "a.txt"), Path.Combine(d, "sub", "c.txt")}, Indexed().Select(Function(r) r.Split("|"c)(0)))
+        WriteLists({d}, {"*.mp3", "*.*"})
+        FromMain(Sub(f) f.TSbtnIndex.PerformClick())
+        Assert.Equal(3, Indexed().Length)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyListsAreWarnedAndRefused()
+        Dim said As New List(Of String)
+        Dim warned As Boolean
+        Using OnDialog(Of frmcMsgBox)(Sub(b)
+                                          said.Add(b.txtMessage.Text)
+                                          b.btnOK.PerformClick()
+                                      End Sub)
+            FromMain(Sub(f)
+                         warned = f.lblWarningFolder.Visible AndAlso f.lblWarningFilter.Visible
+                         f.TSbtnIndex.PerformClick()
+                     End Sub)
+        End Using
+        Assert.True(warned)
+        Assert.Equal({"No folders selected to index!" & vbNewLine & "Add folders to list."}, said)
+        said.Clear()
+        WriteLists({MakeTree()}, {})
+        Using OnDialog(Of frmcMsgBox)(Sub(b)
+                                          said.Add(b.txtMessage.Text)
+                                          b.btnOK.PerformClick()
+                                      End Sub)
+            FromMain(Sub(f) f.TSbtnIndex.PerformClick())
+        End Using
+        Assert.Equal({"No filters selected to index!" & vbNewLine & "Add filters to list."}, said)
+        Assert.False(File.Exists("SIData.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub AFolderOrFilterTwiceIsRefused()
+        Dim d As String = MakeTree()
+        WriteLists({d}, {"*.txt"})
+        Dim said As New List(Of String)
+        Using OnDialog(Of frmcMsgBox)(Sub(b)
+                                          said.Add(b.txtMessage.Text)
+                                          b.btnOK.PerformClick()
+                                      End Sub)
+            FromMain(Sub(f)
+                         f.FBD1.SelectedPath = d
+                         Using OnDialog(Of Form)(Sub(browser) browser.DialogResult = DialogResult.OK, "Browse For Folder")
+                             f.btnAddPath.PerformClick()
+                         End Using
+                         Using OnDialog(Of frmNewFilter)(Sub(n)
+                                                             n.cboFilter.Text = ".txt"
+                                                             n.TSbtnAdd.PerformClick()
+                                                         End Sub)
+                             f.btnAddFilter.PerformClick()
+                         End Using
+                     End Sub)
+        End Using
+        Assert.Equal({"Folder already on the list!", "Filter already on the list!"}, said)
+    End Sub
+
+    <Fact>
+    Public Sub ListsAreSavedAndLoadedAgain()
+        Dim d As String = MakeTree()
+        WriteLists({d, Path.Combine(d, "sub")}, {"*.txt"})
+        Dim rows As Integer
+        FromMain(Sub(f)
+                     f.DGrid1.CurrentCell = f.DGrid1.Rows(1).Cells(0)
+                     f.cmsFoldersRemoveFolder.PerformClick()
+                     Using OnDialog(Of frmNewFilter)(Sub(n) n.TSbtnScanAll.PerformClick())
+                         f.btnAddFilter.PerformClick()
+                     End Using
+                 End Sub)
+        FromMain(Sub(f) rows = f.DGrid1.Rows.Count * 10 + f.DGrid2.Rows.Count)
+        Assert.Equal(12, rows)
+        Assert.Equal({"*.txt", "*.*"}, ReadXMLFile("SIFilters.xml").Tables("SIFilters").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Filter"))))
+    End Sub
+End Class
+
+Public Class NewFilterTests
+    Inherits ProgramFolder
+
+    Private Shared Function Added(ByVal act As Action(Of frmNewFilter)) As String
+        Using n As New frmNewFilter
+            Using OnDialog(act)
+                n.ShowDialog()
+            End Using
+            Return n.NewFilter
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub AddMakesEveryFormOfAnExtensionOnePattern()
+        For Each typed In {"MP3", ".MP3", "*.MP3"}
+            Assert.Equal("|*.MP3", Added(Sub(n)
+                                             n.cboFilter.Text = typed
+                                             n.TSbtnAdd.PerformClick()
+                                         End Sub))
+        Next
+        Assert.Equal("All files|*.*", Added(Sub(n)
+                                                n.cboDescription.SelectedIndex = 0
+                                                n.TSbtnAdd.PerformClick()
+                                            End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub ScanAllAddsAllFilesAndCancelOrCloseAddNothing()
+        Assert.Equal("All files|*.*", Added(Sub(n) n.TSbtnScanAll.PerformClick()))
+        Assert.Equal("", Added(Sub(n)
+                                   n.cboFilter.Text = "MP3"
+                                   n.TSbtnCancel.PerformClick()
+                               End Sub))
+        Assert.Equal("", Added(Sub(n)
+                                   n.cboFilter.Text = "MP3"
+                                   n.Close()
+                               End Sub))
+    End Sub
+End Class
