@@ -683,7 +683,7 @@ Public Class frmMain
         DGrid1.RowTemplate.DefaultCellStyle.SelectionBackColor = SBC
         tmrSaveHistory.Interval = XMLSettings.GetSettings("Program", "TimeSaveHistory", 2, GetType(Integer)) * 1000
         LoadHistory()
-        ShowData(txtSearch.Text)
+        SearchList()
     End Sub
 
     Private Sub DGrid1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DGrid1.KeyPress

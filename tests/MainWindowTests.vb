@@ -191,6 +191,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub KeysAndTrayAndClosingSaveTheWindow()
         Using m = OpenMain()
+            ' The window manager takes the window in hand first; it minimises only a managed window.
+            PumpUntil(Function() False, 500)
             Raise(m, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.T))
             Assert.True(m.TopMost)
             Assert.True(XMLSettings.GetSettings("Program", "AOT", Nothing, GetType(Boolean)))

@@ -65,17 +65,27 @@ Public MustInherit Class ProgramFolder
     ''' <summary>
     ''' Runs act on each visible form of type T (with the given title, if one is given) as it
     ''' shows, e.g. a modal dialog that the next step opens. The act comes through the form's
-    ''' message queue, as a click would, so a close in it ends the dialog's loop. Disposing the
-    ''' returned timer stops the watch.
+    ''' message queue, as a click would, so the dialog's loop sees the close that it makes.
+    ''' Disposing the returned timer stops the watch.
     ''' </summary>
     Protected Shared Function OnDialog(Of T As Form)(ByVal act As Action(Of T), Optional ByVal title As String = Nothing) As Timer
         Dim tmr As New Timer With {.Interval = 50}
-        Dim seen As New List(Of Form)
+        Dim seen As New List(Of Form), done As New List(Of Form)
         AddHandler tmr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                     If TypeOf f Is T AndAlso f.Visible AndAlso (title Is Nothing OrElse f.Text = title) AndAlso Not seen.Contains(f) Then
-                                         seen.Add(f)
-                                         f.BeginInvoke(act, f)
+                                     If TypeOf f Is T AndAlso f.Visible AndAlso (title Is Nothing OrElse f.Text = title) Then
+                                         If done.Contains(f) Then
+                                             ' The act closed the dialog, but Mono refuses a close while
+                                             ' another modal form is still the active one (focus comes
+                                             ' late under Xvfb): the dialog is ended with its result.
+                                             f.BeginInvoke(New MethodInvoker(Sub() f.DialogResult = If(f.DialogResult = DialogResult.None, DialogResult.Cancel, f.DialogResult)))
+                                         ElseIf Not seen.Contains(f) Then
+                                             seen.Add(f)
+                                             f.BeginInvoke(New MethodInvoker(Sub()
+                                                                                 act(CType(f, T))
+                                                                                 done.Add(f)
+                                                                             End Sub))
+                                         End If
                                      End If
                                  Next
                              End Sub
