@@ -28,6 +28,8 @@ Public Class frmIndexFiles
             End If
             dtTable.Rows.Add(txt(0), txt(1))
             DGrid2.DataSource = dtTable
+            ' Mono raises RowsAdded before a newly bound row is counted, so the warnings are set here.
+            ShowWarnnings()
             ' Binding rebuilds the columns, so the widths are set again. A ratio of 100 to 50
             ' gives Description two thirds of the grid width.
             DGrid2.Columns("Description").FillWeight = 100
@@ -278,6 +280,7 @@ Public Class frmIndexFiles
             End If
             dtTable.Rows.Add(FBD1.SelectedPath)
             DGrid1.DataSource = dtTable
+            ShowWarnnings()
             DGrid1.Columns("FullPath").FillWeight = 100
             SaveDirs()
         End If

@@ -76,17 +76,22 @@ Public Class IndexFilesTests
     <Fact>
     Public Sub EmptyListsAreWarnedAndRefused()
         Dim said As New List(Of String)
-        Dim warned As Boolean
+        Dim warned As Boolean()() = Nothing
         Using OnDialog(Of frmcMsgBox)(Sub(b)
                                           said.Add(b.txtMessage.Text)
                                           b.btnOK.PerformClick()
                                       End Sub)
             FromMain(Sub(f)
-                         warned = f.lblWarningFolder.Visible AndAlso f.lblWarningFilter.Visible
+                         warned = {New Boolean() {f.lblWarningFolder.Visible, f.lblWarningFilter.Visible}}
+                         Using OnDialog(Of frmNewFilter)(Sub(n) n.TSbtnScanAll.PerformClick())
+                             f.btnAddFilter.PerformClick()
+                         End Using
+                         warned = {warned(0), New Boolean() {f.lblWarningFolder.Visible, f.lblWarningFilter.Visible}}
                          f.TSbtnIndex.PerformClick()
                      End Sub)
         End Using
-        Assert.True(warned)
+        Assert.Equal({True, True}, warned(0))
+        Assert.Equal({True, False}, warned(1))
         Assert.Equal({"No folders selected to index!" & vbNewLine & "Add folders to list."}, said)
         said.Clear()
         WriteLists({MakeTree()}, {})
