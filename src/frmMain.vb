@@ -185,6 +185,9 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again whenever the window is made anew, as ShowInTaskbar does on
+        ' minimising to the tray and restoring; the settings are loaded once.
+        If FormLoaded Then Exit Sub
         LoadSettings()
 
         ApplyColors(Me)

@@ -196,6 +196,7 @@ Public Class MainWindowTests
             Raise(m, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.T))
             Assert.True(m.TopMost)
             Assert.True(XMLSettings.GetSettings("Program", "AOT", Nothing, GetType(Boolean)))
+            m.Size = New Size(640, 480)
             Raise(m, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Q))
             PumpUntil(Function() m.NI1.Visible, 3000)
             Assert.True(m.NI1.Visible)
@@ -204,7 +205,6 @@ Public Class MainWindowTests
             Assert.Equal(FormWindowState.Normal, m.WindowState)
             Assert.False(m.NI1.Visible)
             Assert.True(m.ShowInTaskbar)
-            m.Size = New Size(640, 480)
             SBC = Color.FromArgb(9, 8, 7)
             OpacityLevel = 0.5
             m.Close()
