@@ -82,7 +82,7 @@ Public Class frmIndexFiles
             dsDst = ReadXMLFile("SIDirs.xml")
             If IsNothing(dsDst) Then
                 DGrid1.DataSource = Nothing
-                DGrid1.Columns.Add("FullPath", "Full path")
+                DGrid1.Columns.Add("Full path", "FullPath")
                 DGrid1.Columns("FullPath").FillWeight = 100
             Else
                 DGrid1.Columns.Clear()
