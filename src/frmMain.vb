@@ -173,6 +173,9 @@ Public Class frmMain
             SetAOT()
         ElseIf e.KeyCode = Keys.Q And e.Control Then
             Me.WindowState = FormWindowState.Minimized
+        ElseIf e.KeyCode = Keys.Enter And DGrid1.Focused Then
+            ' Mono's grid moves to the next row on Enter even when its own KeyDown is handled.
+            e.Handled = True
         End If
     End Sub
     ''' <summary>

@@ -140,17 +140,20 @@ Public Class MainWindowTests
     <Fact>
     Public Sub OpenFileHandsTheRowsPathToTheDesktop()
         Dim opened As String = NoteOpenedFiles()
-        Dim target As String = Path.Combine(Folder, "a b.txt")
-        File.WriteAllText(target, "a")
-        WriteIndex(target)
+        Dim first As String = Path.Combine(Folder, "a b.txt")
+        WriteIndex(first, Path.Combine(Folder, "second.txt"))
         Using m = OpenMain()
             Search(m, "")
+            Grid(m).Focus()
+            Grid(m).CurrentCell = Grid(m).Rows(0).Cells(1)
             m.cmsFilesOpenFile.PerformClick()
-            Raise(Grid(m), "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+            ' Enter goes through the message loop to the focused grid, as a real key press does.
+            SendKeys.SendWait("{ENTER}")
+            Assert.Equal(0, Grid(m).CurrentRow.Index)
             Raise(Grid(m), "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
         End Using
         PumpUntil(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = 3, 5000)
-        Assert.Equal({target, target, target}, File.ReadAllLines(opened))
+        Assert.Equal({first, first, first}, File.ReadAllLines(opened))
     End Sub
 
     <Fact>
