@@ -252,8 +252,9 @@ Module modMain
     Public Sub RunInBrowser(ByVal link As String)
         Try
             Dim myProcessStartInfo As New ProcessStartInfo(link)
-            ' Mono's shell execute hands no document or link on to xdg-open, so xdg-open is started itself.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then myProcessStartInfo = New ProcessStartInfo("xdg-open", """" & link & """")
+            ' Mono's shell execute hands no document or link on to xdg-open, so xdg-open is started itself,
+            ' with a web address: it takes a link with no scheme for a file name.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then myProcessStartInfo = New ProcessStartInfo("xdg-open", """" & If(link.Contains("://"), link, "http://" & link) & """")
             myProcessStartInfo.UseShellExecute = True
             Process.Start(myProcessStartInfo)
         Catch ex As Exception

@@ -27,7 +27,7 @@ Public Class MessageBoxTests
             cMsgBox("Get a key", MsgBoxStyle.OkOnly, , "www.key-vendor.example")
         End Using
         PumpUntil(Function() File.Exists(opened), 5000)
-        Assert.Equal({"www.key-vendor.example"}, File.ReadAllLines(opened))
+        Assert.Equal({"http://www.key-vendor.example"}, File.ReadAllLines(opened))
         Assert.Equal("Get a key", copied)
     End Sub
 End Class
