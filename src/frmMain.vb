@@ -174,7 +174,8 @@ Public Class frmMain
         ElseIf e.KeyCode = Keys.Q And e.Control Then
             Me.WindowState = FormWindowState.Minimized
         ElseIf e.KeyCode = Keys.Enter And DGrid1.Focused Then
-            ' Mono's grid moves to the next row on Enter even when its own KeyDown is handled.
+            ' Handled here, before the grid sees it: Mono's grid moves to the next row on Enter even
+            ' when its own KeyDown is handled.
             e.Handled = True
         End If
     End Sub
@@ -630,8 +631,6 @@ Public Class frmMain
             If DGrid1.SelectedRows.Count > 0 Then
                 ShowFileInfo()
             End If
-        ElseIf e.KeyCode = Keys.Enter Then
-            e.Handled = True
         End If
     End Sub
     Private Sub txtFilesShown_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFilesShown.KeyDown
