@@ -170,6 +170,8 @@ Public Class frmMain
     ''' </summary>
     Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.T And e.Control Then
+            ' Handled, so that Mono's search box does not hand the key on to the form a second time.
+            e.Handled = True
             SetAOT()
         ElseIf e.KeyCode = Keys.Q And e.Control Then
             Me.WindowState = FormWindowState.Minimized

@@ -196,7 +196,9 @@ Public Class MainWindowTests
         Using m = OpenMain()
             ' The window manager takes the window in hand first; it minimises only a managed window.
             PumpUntil(Function() False, 500)
-            Raise(m, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.T))
+            ' Ctrl+T goes through the message loop to the search box, which has the focus at start.
+            m.txtSearch.Focus()
+            SendKeys.SendWait("^t")
             Assert.True(m.TopMost)
             Assert.True(XMLSettings.GetSettings("Program", "AOT", Nothing, GetType(Boolean)))
             m.Size = New Size(640, 480)
