@@ -144,6 +144,9 @@ Public Class MainWindowTests
         WriteIndex(first, Path.Combine(Folder, "second.txt"))
         Using m = OpenMain()
             Search(m, "")
+            ' Once the window manager activates the window, frmMain_Activated moves the focus to the
+            ' search box; the grid is focused after that.
+            PumpUntil(Function() Form.ActiveForm Is m, 5000)
             Grid(m).Focus()
             Grid(m).CurrentCell = Grid(m).Rows(0).Cells(1)
             m.cmsFilesOpenFile.PerformClick()
