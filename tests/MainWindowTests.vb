@@ -124,10 +124,12 @@ Public Class MainWindowTests
             m.rbShowAllFiles.Checked = True
             Assert.Equal(4, Grid(m).Rows.Count)
             Assert.True(XMLSettings.GetSettings("Program", "ShowAllFiles", Nothing, GetType(Boolean)))
-            Dim letter As New KeyEventArgs(Keys.A), digit As New KeyEventArgs(Keys.D1)
+            Dim letter As New KeyEventArgs(Keys.A), digit As New KeyEventArgs(Keys.D1), symbol As New KeyEventArgs(Keys.D1 Or Keys.Shift)
             Raise(m.txtFilesShown, "OnKeyDown", letter)
             Raise(m.txtFilesShown, "OnKeyDown", digit)
+            Raise(m.txtFilesShown, "OnKeyDown", symbol)
             Assert.True(letter.SuppressKeyPress)
+            Assert.True(symbol.SuppressKeyPress)
             Assert.False(digit.SuppressKeyPress)
             m.txtFilesShown.Text = "1"
             Raise(m.txtFilesShown, "OnKeyDown", New KeyEventArgs(Keys.Enter))
