@@ -19,8 +19,8 @@ Public Class frmNewFilter
     Private Sub TSbtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSbtnAdd.Click
 
         ' Strips any dots and stars the user typed before adding "*.", so "MP3", ".MP3" and
-        ' "*.MP3" all become "*.MP3". A lone "*" becomes "*.*".
-        If Not cboFilter.Text = "*" Then
+        ' "*.MP3" all become "*.MP3". A lone "*" or "*.*" becomes "*.*".
+        If Not cboFilter.Text = "*" And Not cboFilter.Text = "*.*" Then
             cboFilter.Text = Replace(cboFilter.Text, ".", "")
             cboFilter.Text = Replace(cboFilter.Text, "*", "")
             cboFilter.Text = "*." & cboFilter.Text

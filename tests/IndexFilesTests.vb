@@ -172,6 +172,10 @@ Public Class NewFilterTests
                                                 n.cboDescription.SelectedIndex = 0
                                                 n.TSbtnAdd.PerformClick()
                                             End Sub))
+        Assert.Equal("|*.*", Added(Sub(n)
+                                       n.cboFilter.Text = "*.*"
+                                       n.TSbtnAdd.PerformClick()
+                                   End Sub))
     End Sub
 
     <Fact>
