@@ -34,7 +34,7 @@ Public Class frmFileInfo
         DGrid1.Rows.Add("Created", Format(f.CreationTime, "Short Date"))
         DGrid1.Rows.Add("Last write", Format(f.LastWriteTime, "Short Date"))
         DGrid1.Rows.Add("Last access", Format(f.LastAccessTime, "Short Date"))
-        DGrid1.Rows.Add("ReadOnly", Format(f.IsReadOnly, "Short Date"))
+        DGrid1.Rows.Add("ReadOnly", Format(f.IsReadOnly, "Yes/No"))
     End Sub
 
     Private Sub RebuildColumns()

@@ -170,12 +170,12 @@ Public Class MainWindowTests
             Search(m, "")
             Dim shown As String() = Nothing
             Using OnDialog(Of frmFileInfo)(Sub(f)
-                                               shown = {f.txtFullPath.Text, CStr(f.DGrid1.Rows(0).Cells(1).Value), CStr(f.DGrid1.Rows(2).Cells(1).Value)}
+                                               shown = {f.txtFullPath.Text, CStr(f.DGrid1.Rows(0).Cells(1).Value), CStr(f.DGrid1.Rows(2).Cells(1).Value), CStr(f.DGrid1.Rows(6).Cells(1).Value)}
                                                f.btnOK.PerformClick()
                                            End Sub)
                 Raise(Grid(m), "OnKeyDown", New KeyEventArgs(Keys.NumPad0))
             End Using
-            Assert.Equal({target, "big.bin", "1048576.00 bytes (1.00) MB"}, shown)
+            Assert.Equal({target, "big.bin", "1048576.00 bytes (1.00) MB", "No"}, shown)
         End Using
     End Sub
 
