@@ -322,6 +322,7 @@ Public Class frmIndexFiles
             If e.RowIndex = -1 Then
                 Exit Sub
             End If
+            sender.CurrentCell = sender.Rows(e.RowIndex).Cells(e.ColumnIndex)
             sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected = True
             pCur = sender.PointToClient(getCursor)
             ' Remove is enabled only when the click landed on a row.
@@ -347,6 +348,7 @@ Public Class frmIndexFiles
             If e.RowIndex = -1 Then
                 Exit Sub
             End If
+            sender.CurrentCell = sender.Rows(e.RowIndex).Cells(e.ColumnIndex)
             sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected = True
             pCur = sender.PointToClient(getCursor)
             cmsFiltersRemoveFilter.Enabled = True

@@ -215,7 +215,8 @@ Public Class frmMain
         End Try
     End Sub
     Private Sub DGrid1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGrid1.CellDoubleClick
-        RunFile(DGrid1.CurrentRow.Cells("FullPath").Value)
+        ' A header double-click (row index -1) opens nothing.
+        If e.RowIndex <> -1 Then RunFile(DGrid1.CurrentRow.Cells("FullPath").Value)
     End Sub
 
     Private Sub DGrid1_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGrid1.DataError
@@ -237,8 +238,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Right-clicking a row opens the menu for that row. A header click (row index -1) is ignored.
-    ''' With zero or one row selected, the selection moves to the clicked row. A larger selection is
-    ''' kept.
+    ''' With zero or one row selected, the current row and the selection move to the clicked row, so
+    ''' the menu's actions take that row. A larger selection is kept.
     ''' </summary>
     Private Sub Dgrid1_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGrid1.CellMouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -249,6 +250,7 @@ Public Class frmMain
                 For selection As Integer = 0 To DGrid1.SelectedRows.Count - 1
                     DGrid1.SelectedRows(selection).Selected = False
                 Next
+                sender.CurrentCell = sender.Rows(e.RowIndex).Cells(e.ColumnIndex)
                 sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected = True
             End If
             Dim location As Point = DGrid1.PointToClient(getCursor())
