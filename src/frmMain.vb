@@ -120,11 +120,11 @@ Public Class frmMain
         End If
     End Sub
     ''' <summary>
-    ''' Size, splitter and path visibility are not written while the window is maximized, so the
-    ''' stored size stays the normal one.
+    ''' Size, splitter and path visibility are not written while the window is maximized or
+    ''' minimized, so the stored size stays the normal one.
     ''' </summary>
     Private Sub SaveSettings()
-        If (Me.WindowState <> FormWindowState.Maximized) Or Me.WindowState = FormWindowState.Minimized Then
+        If Me.WindowState = FormWindowState.Normal Then
             XMLSettings.WriteSettings("Program", "Width", Me.Width, GetType(String))
             XMLSettings.WriteSettings("Program", "Height", Me.Height, GetType(String))
             XMLSettings.WriteSettings("Program", "Splitter", SC1.SplitterDistance, GetType(String))
