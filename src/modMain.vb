@@ -27,9 +27,8 @@ Module modMain
 #End Region
 
     Public Function ClearTxtBox(ByRef frm As Form) As Boolean
-        For Each ctl As Control In frm.Controls
-            ClearBoxes(ctl)
-        Next
+        ' The form itself is the top of the walk, so boxes placed directly on it are cleared too.
+        ClearBoxes(frm)
     End Function
 
     Private Sub ClearBoxes(ByVal actl As Control)
@@ -227,10 +226,8 @@ Module modMain
 
     Public Sub ApplyColors(ByRef frm As Form)
         Try
-            Dim ctl As Control
-            For Each ctl In frm.Controls
-                ColorBoxes(ctl)
-            Next
+            ' The form itself is the top of the walk, so boxes placed directly on it are coloured too.
+            ColorBoxes(frm)
         Catch ex As Exception
             cMsgBox(ex.Message + vbNewLine + ex.StackTrace)
         End Try
