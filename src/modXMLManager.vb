@@ -33,6 +33,7 @@ Public Class modXMLManager
         Else
             DS.Tables(Category).Columns.Remove(Field)
             DS.WriteXml(mXmlFile, XmlWriteMode.WriteSchema)
+            DeleteSettings = True
         End If
 
     End Function ' end function
@@ -61,6 +62,7 @@ Public Class modXMLManager
 
 
         DS.WriteXml(mXmlFile, XmlWriteMode.WriteSchema)
+        WriteSettings = True
 
     End Function ' end function
 
