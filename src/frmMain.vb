@@ -309,12 +309,12 @@ Public Class frmMain
             txtSearch.AutoCompleteCustomSource.Add(txtSearch.Text)
             txtSearch.Items.Add(txtSearch.Text)
 
-            ' HistoryDays caps the number of entries. The oldest entry is at index 0, and at most
-            ' one is dropped per call. For example, with a cap of 10 and 11 items, the first is
+            ' HistoryDays caps the number of entries. The oldest entries are at the start and are
+            ' dropped down to the cap. For example, with a cap of 10 and 11 items, the first is
             ' removed and 10 are written.
-            If txtSearch.Items.Count > DaysToKeep Then
+            Do While txtSearch.Items.Count > DaysToKeep
                 txtSearch.Items.RemoveAt(0)
-            End If
+            Loop
 
             If DaysToKeep > txtSearch.Items.Count Then DaysToKeep = txtSearch.Items.Count
             For i As Integer = 0 To DaysToKeep - 1
