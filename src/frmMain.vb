@@ -565,9 +565,10 @@ Public Class frmMain
 
     ''' <summary>
     ''' The tray icon is hidden before End, so it does not stay in the notification area after the
-    ''' process ends.
+    ''' process ends. End raises no FormClosing, so the settings are saved here.
     ''' </summary>
     Private Sub mnubtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnubtnExit.Click
+        SaveSettings()
         NI1.Visible = False
         End
     End Sub
