@@ -288,7 +288,7 @@ Public Class frmMain
     ''' <summary>
     ''' Highlights the count box with the selection colour while it has focus.
     ''' </summary>
-    Private Sub txtSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilesShown.GotFocus
+    Private Sub txtFilesShown_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilesShown.GotFocus
         sender.backcolor = SBC
     End Sub
     ''' <summary>
@@ -355,7 +355,7 @@ Public Class frmMain
             SaveHistory()
         End If
     End Sub
-    Private Sub txtSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilesShown.LostFocus
+    Private Sub txtFilesShown_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilesShown.LostFocus
         sender.backcolor = NSBC
     End Sub
 
