@@ -1,6 +1,6 @@
 Public Class frmcMsgBox
 #Region "Variables"
-    Private result2 As MsgBoxResult
+    Private ChosenResult As MsgBoxResult
     Private LinkClick As String
     Private ClosingForm As Boolean
 #End Region
@@ -39,7 +39,7 @@ Public Class frmcMsgBox
 
     Public ReadOnly Property Result() As String
         Get
-            Result = CStr(CInt(result2))
+            Result = CStr(CInt(ChosenResult))
         End Get
     End Property
 #End Region
@@ -58,9 +58,9 @@ Public Class frmcMsgBox
     Private Sub Accept()
         ClosingForm = True
         If btnOK.Text = "Accept" Then
-            result2 = MsgBoxResult.Ok
+            ChosenResult = MsgBoxResult.Ok
         ElseIf btnOK.Text = "Yes" Then
-            result2 = MsgBoxResult.Yes
+            ChosenResult = MsgBoxResult.Yes
         End If
         Close()
     End Sub
@@ -72,9 +72,9 @@ Public Class frmcMsgBox
     Private Sub Cancel()
         ClosingForm = True
         If btnCancel.Text = "Cancel" Then
-            result2 = MsgBoxResult.Cancel
+            ChosenResult = MsgBoxResult.Cancel
         ElseIf btnCancel.Text = "No" Then
-            result2 = MsgBoxResult.No
+            ChosenResult = MsgBoxResult.No
         End If
         Close()
     End Sub
