@@ -10,24 +10,24 @@ Public Class frmMain
             My.Application.Info.Version.Build & "." & _
             My.Application.Info.Version.Revision & " / Key valid for next " & KeyValidFor() & " days"
         NI1.Icon = Me.Icon
-        Dim MediaRegSBC() As String
+        Dim ColorParts() As String
         Dim rgb(2) As Integer
         ' Colours are stored as "R,G,B", for example "255,255,225", and each part is read as a
         ' 0-255 channel.
-        MediaRegSBC = Split(XMLSettings.GetSettings("Program", "SBC", "255,255,225", GetType(String)), ",")
-        rgb(0) = CInt(MediaRegSBC(0))
-        rgb(1) = CInt(MediaRegSBC(1))
-        rgb(2) = CInt(MediaRegSBC(2))
+        ColorParts = Split(XMLSettings.GetSettings("Program", "SBC", "255,255,225", GetType(String)), ",")
+        rgb(0) = CInt(ColorParts(0))
+        rgb(1) = CInt(ColorParts(1))
+        rgb(2) = CInt(ColorParts(2))
         SBC = Color.FromArgb(rgb(0), rgb(1), rgb(2))
 
-        ReDim MediaRegSBC(2)
-        MediaRegSBC(0) = CStr(0)
-        MediaRegSBC(1) = CStr(0)
-        MediaRegSBC(2) = CStr(0)
-        MediaRegSBC = Split(XMLSettings.GetSettings("Program", "NSBC", "255,255,255", GetType(String)), ",")
-        rgb(0) = CInt(MediaRegSBC(0))
-        rgb(1) = CInt(MediaRegSBC(1))
-        rgb(2) = CInt(MediaRegSBC(2))
+        ReDim ColorParts(2)
+        ColorParts(0) = "0"
+        ColorParts(1) = "0"
+        ColorParts(2) = "0"
+        ColorParts = Split(XMLSettings.GetSettings("Program", "NSBC", "255,255,255", GetType(String)), ",")
+        rgb(0) = CInt(ColorParts(0))
+        rgb(1) = CInt(ColorParts(1))
+        rgb(2) = CInt(ColorParts(2))
         NSBC = Color.FromArgb(rgb(0), rgb(1), rgb(2))
 
         Me.Width = XMLSettings.GetSettings("Program", "Width", Me.Width, GetType(String))
