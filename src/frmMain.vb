@@ -639,9 +639,9 @@ Public Class frmMain
         End If
     End Sub
     Private Sub txtFilesShown_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFilesShown.KeyDown
-        ' Only digits (48-57 on the main keys without Shift, 96-105 on the keypad), editing keys and
-        ' Enter are let through. Enter reloads the grid with the new cap.
-        If ((e.KeyCode >= 48) And (e.KeyCode <= 57) And Not e.Shift) Or ((e.KeyCode >= 96) And (e.KeyCode <= 105)) Or
+        ' Only digits (on the main keys without Shift, or on the keypad), editing keys and Enter are
+        ' let through. Enter reloads the grid with the new cap.
+        If ((e.KeyCode >= Keys.D0) And (e.KeyCode <= Keys.D9) And Not e.Shift) Or ((e.KeyCode >= Keys.NumPad0) And (e.KeyCode <= Keys.NumPad9)) Or
             e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Left Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Enter Then
             e.Handled = True
             If e.KeyCode = Keys.Enter Then
