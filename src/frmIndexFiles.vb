@@ -71,7 +71,7 @@ Public Class frmIndexFiles
                     dtTable.Rows.Add(DGrid1.Rows(i).Cells("FullPath").Value)
                 Next
             End If
-10:         dtTable.WriteXml("SIDirs.xml")
+            dtTable.WriteXml("SIDirs.xml")
         Catch ex As Exception
             Call cMsgBox(ex.Message & vbNewLine & ex.StackTrace)
         End Try
@@ -113,7 +113,7 @@ Public Class frmIndexFiles
                     dtTable.Rows.Add(DGrid2.Rows(i).Cells("Description").Value, DGrid2.Rows(i).Cells("Filter").Value)
                 Next
             End If
-10:         dtTable.WriteXml("SIFilters.xml")
+            dtTable.WriteXml("SIFilters.xml")
         Catch ex As Exception
             Call cMsgBox(ex.Message & vbNewLine & ex.StackTrace)
         End Try
