@@ -265,8 +265,7 @@ Public Class frmIndexFiles
         Call AddFolder()
     End Sub
     Private Sub AddFolder()
-        Dim ShowDialog1 As DialogResult = FBD1.ShowDialog()
-        If ShowDialog1 = DialogResult.OK Then
+        If FBD1.ShowDialog() = DialogResult.OK Then
             Dim dtTable As DataTable = DGrid1.DataSource
             If FolderExists(FBD1.SelectedPath) >= 0 Then
                 Call cMsgBox("Folder already on the list!")
