@@ -162,8 +162,8 @@ Public Class frmIndexFiles
                 ' from an earlier run would otherwise end this run at once.
                 CancelIndexing = False
             End If
-            Dim leStr As String = ""
-            Dim leFilters As String = ""
+            Dim FolderList As String = ""
+            Dim FilterList As String = ""
             Dim dtSIData As DataTable
             IndexingInProgress = True
             If DGrid1.Rows.Count = 0 Then
@@ -178,29 +178,29 @@ Public Class frmIndexFiles
             ' Paths are joined with "|". For example, rows "C:\A" and "D:\B" give "C:\A|D:\B".
             For i = 0 To DGrid1.Rows.Count - 1
                 If i = 0 Then
-                    leStr = DGrid1.Rows(i).Cells("FullPath").Value
+                    FolderList = DGrid1.Rows(i).Cells("FullPath").Value
                 Else
-                    leStr += "|" & DGrid1.Rows(i).Cells("FullPath").Value
+                    FolderList += "|" & DGrid1.Rows(i).Cells("FullPath").Value
                 End If
             Next
             For i = 0 To DGrid2.Rows.Count - 1
                 ' Any "*.*" row replaces the whole filter string, even text already joined. For
                 ' rows "*.txt", "*.*", "*.doc" the result is just "*.*".
                 If DGrid2.Rows(i).Cells("Filter").Value = "*.*" Then
-                    leFilters = "*.*"
+                    FilterList = "*.*"
                     Exit For
                 End If
                 If i = 0 Then
-                    leFilters = DGrid2.Rows(i).Cells("Filter").Value
+                    FilterList = DGrid2.Rows(i).Cells("Filter").Value
                 Else
-                    leFilters += "|" & DGrid2.Rows(i).Cells("Filter").Value
+                    FilterList += "|" & DGrid2.Rows(i).Cells("Filter").Value
                 End If
             Next
             lblStatus.Text = "Status: Indexing in progress"
             ' Indexing runs on the UI thread inside this call, so the label is repainted now
             ' rather than after GetListOfFiles returns.
             lblStatus.Refresh()
-            dtSIData = GetListOfFiles(leStr, leFilters, PB1, lblFilesIndexed, cbSubfolders.Checked)
+            dtSIData = GetListOfFiles(FolderList, FilterList, PB1, lblFilesIndexed, cbSubfolders.Checked)
             ' A Nothing result leaves the previous ListOfFiles in place, and that table is what
             ' gets written to SIData.xml.
             If Not IsNothing(dtSIData) Then ListOfFiles = dtSIData
