@@ -3,14 +3,14 @@ Imports System.IO
 Public Class frmFileInfo
 
 
-    Private FileName As String
+    Private _FileName As String
     ''' <summary>
     ''' Set this before showing the form, since Load builds FileInfo from it and a null path throws
     ''' there.
     ''' </summary>
-    Public WriteOnly Property _FileName() As String
+    Public WriteOnly Property FileName() As String
         Set(ByVal value As String)
-            FileName = value
+            _FileName = value
         End Set
     End Property
 
@@ -19,8 +19,8 @@ Public Class frmFileInfo
         ' Must run before any Rows.Add, because the rows rely on the Description, Value column
         ' order it sets up.
         Call RebuildColumns()
-        Dim f As New FileInfo(FileName)
-        txtFullPath.Text = FileName
+        Dim f As New FileInfo(_FileName)
+        txtFullPath.Text = _FileName
         DGrid1.Rows.Add("Name", f.Name)
         DGrid1.Rows.Add("Extension", f.Extension)
 

@@ -578,7 +578,7 @@ Public Class frmMain
     End Sub
     Private Sub ShowFileInfo()
         ' File info and open act on CurrentRow, not on the whole selection.
-        frmFileInfo._FileName = DGrid1.CurrentRow.Cells("FullPath").Value
+        frmFileInfo.FileName = DGrid1.CurrentRow.Cells("FullPath").Value
         frmFileInfo.ShowDialog(Me)
         frmFileInfo.Dispose()
     End Sub
