@@ -368,12 +368,13 @@ Public Class frmIndexFiles
 
     Private Sub cmsFoldersRemoveFolder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsFoldersRemoveFolder.Click
         ' Removing raises RowsRemoved, which updates the warnings, and the file is saved straight
-        ' away.
-        DGrid1.Rows.RemoveAt(DGrid1.CurrentRow.Index)
+        ' away. The row goes through its bound DataRowView: under Mono, Rows.RemoveAt leaves the
+        ' table's row.
+        DGrid1.CurrentRow.DataBoundItem.Delete()
         SaveDirs()
     End Sub
     Private Sub cmsFiltersRemoveFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsFiltersRemoveFilter.Click
-        DGrid2.Rows.RemoveAt(DGrid2.CurrentRow.Index)
+        DGrid2.CurrentRow.DataBoundItem.Delete()
         SaveFilters()
     End Sub
 

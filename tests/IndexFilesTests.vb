@@ -47,6 +47,10 @@ Public Class IndexFilesTests
         Return ReadXMLFile("SIData.xml").Tables("Files").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FullPath") & "|" & r("Filename") & "|" & r("Type"))).OrderBy(Function(p) p).ToArray()
     End Function
 
+    Private Shared Function SavedList(ByVal table As String, ByVal column As String) As String()
+        Return ReadXMLFile(table & ".xml").Tables(table).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(column))).ToArray()
+    End Function
+
     <Fact>
     Public Sub StartIndexingFindsTheFilteredFilesAndTheMainGridShowsThem()
         Dim d As String = MakeTree()
@@ -144,7 +148,31 @@ Public Class IndexFilesTests
                  End Sub)
         FromMain(Sub(f) rows = f.DGrid1.Rows.Count * 10 + f.DGrid2.Rows.Count)
         Assert.Equal(12, rows)
-        Assert.Equal({"*.txt", "*.*"}, ReadXMLFile("SIFilters.xml").Tables("SIFilters").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Filter"))))
+        Assert.Equal({"*.txt", "*.*"}, SavedList("SIFilters", "Filter"))
+    End Sub
+
+    <Fact>
+    Public Sub RemoveTakesThePickedEntryAndTheNextAddKeepsIt()
+        Dim d As String = MakeTree()
+        WriteLists({d, Path.Combine(d, "sub")}, {"*.a", "*.b", "*.c"})
+        FromMain(Sub(f)
+                     f.DGrid1.CurrentCell = f.DGrid1.Rows(0).Cells(0)
+                     f.cmsFoldersRemoveFolder.PerformClick()
+                     f.FBD1.SelectedPath = Folder
+                     Using OnDialog(Of Form)(Sub(browser) browser.DialogResult = DialogResult.OK, "Browse For Folder")
+                         f.btnAddPath.PerformClick()
+                     End Using
+                     f.DGrid2.CurrentCell = f.DGrid2.Rows(1).Cells("Description")
+                     f.cmsFiltersRemoveFilter.PerformClick()
+                     Using OnDialog(Of frmNewFilter)(Sub(n)
+                                                         n.cboFilter.Text = "d"
+                                                         n.TSbtnAdd.PerformClick()
+                                                     End Sub)
+                         f.btnAddFilter.PerformClick()
+                     End Using
+                 End Sub)
+        Assert.Equal({Path.Combine(d, "sub"), Folder}, SavedList("SIDirs", "FullPath"))
+        Assert.Equal({"*.a", "*.c", "*.d"}, SavedList("SIFilters", "Filter"))
     End Sub
 End Class
 
