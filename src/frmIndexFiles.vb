@@ -410,8 +410,11 @@ Public Class frmIndexFiles
         Call ShowWarnnings()
     End Sub
     Private Sub DGrid2_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGrid2.CellValueChanged
+        ' Cleared while saving: SaveFilters' EndEdit raises this event again under Mono.
         If FormLoaded Then
+            FormLoaded = False
             SaveFilters()
+            FormLoaded = True
         End If
     End Sub
 End Class

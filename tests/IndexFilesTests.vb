@@ -174,6 +174,22 @@ Public Class IndexFilesTests
         Assert.Equal({Path.Combine(d, "sub"), Folder}, SavedList("SIDirs", "FullPath"))
         Assert.Equal({"*.a", "*.c", "*.d"}, SavedList("SIFilters", "Filter"))
     End Sub
+
+    <Fact>
+    Public Sub AFilterEditedInItsCellIsSavedAtOnce()
+        WriteLists({MakeTree()}, {"*.a", "*.b", "*.c"})
+        Dim saved As String() = Nothing
+        FromMain(Sub(f)
+                     f.DGrid2.CurrentCell = f.DGrid2.Rows(1).Cells("Filter")
+                     f.DGrid2.BeginEdit(True)
+                     f.DGrid2.EditingControl.Text = "*.bx"
+                     ' Enter reaches the cell's editor as the message loop hands on a real key press,
+                     ' through PreProcessMessage, where the grid commits the edit.
+                     f.DGrid2.EditingControl.PreProcessMessage(Message.Create(f.DGrid2.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+                     saved = SavedList("SIFilters", "Filter")
+                 End Sub)
+        Assert.Equal({"*.a", "*.bx", "*.c"}, saved)
+    End Sub
 End Class
 
 Public Class NewFilterTests
