@@ -14,6 +14,7 @@ Public Class frmIndexFiles
             Dim FilterExistsAt As Integer = FilterExists(txt(1))
             If FilterExistsAt >= 0 Then
                 Call cMsgBox("Filter already on the list!")
+                frmNewFilter.Dispose()
                 Exit Sub
             End If
             ' DataSource is Nothing when the grid holds only unbound columns. A new table is

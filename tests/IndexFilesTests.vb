@@ -135,6 +135,31 @@ Public Class IndexFilesTests
     End Sub
 
     <Fact>
+    Public Sub AfterARefusalTheNextNewFilterStartsEmptyAndItsCloseAddsNothing()
+        WriteLists({MakeTree()}, {"*.txt"})
+        Dim reopened As String = Nothing
+        Using OnDialog(Of frmcMsgBox)(Sub(b) b.btnOK.PerformClick())
+            FromMain(Sub(f)
+                         Using OnDialog(Of frmNewFilter)(Sub(n)
+                                                             n.cboFilter.Text = "txt"
+                                                             n.TSbtnAdd.PerformClick()
+                                                         End Sub)
+                             f.btnAddFilter.PerformClick()
+                         End Using
+                         Using OnDialog(Of frmNewFilter)(Sub(n)
+                                                             reopened = n.cboFilter.Text
+                                                             n.cboFilter.Text = "png"
+                                                             n.Close()
+                                                         End Sub)
+                             f.btnAddFilter.PerformClick()
+                         End Using
+                     End Sub)
+        End Using
+        Assert.Equal("", reopened)
+        Assert.Equal({"*.txt"}, SavedList("SIFilters", "Filter"))
+    End Sub
+
+    <Fact>
     Public Sub ListsAreSavedAndLoadedAgain()
         Dim d As String = MakeTree()
         WriteLists({d, Path.Combine(d, "sub")}, {"*.txt"})
