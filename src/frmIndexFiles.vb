@@ -370,11 +370,13 @@ Public Class frmIndexFiles
     Private Sub cmsFoldersRemoveFolder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsFoldersRemoveFolder.Click
         ' Removing raises RowsRemoved, which updates the warnings, and the file is saved straight
         ' away. The row goes through its bound DataRowView: under Mono, Rows.RemoveAt leaves the
-        ' table's row.
+        ' table's row, and a delete while a cell of the row is edited takes the next row.
+        DGrid1.EndEdit()
         DGrid1.CurrentRow.DataBoundItem.Delete()
         SaveDirs()
     End Sub
     Private Sub cmsFiltersRemoveFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsFiltersRemoveFilter.Click
+        DGrid2.EndEdit()
         DGrid2.CurrentRow.DataBoundItem.Delete()
         SaveFilters()
     End Sub

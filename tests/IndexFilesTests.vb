@@ -47,6 +47,15 @@ Public Class IndexFilesTests
         Return ReadXMLFile("SIData.xml").Tables("Files").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FullPath") & "|" & r("Filename") & "|" & r("Type"))).OrderBy(Function(p) p).ToArray()
     End Function
 
+    ''' <summary>A right mouse button pressed and let go on a cell, sent to the grid's window as a real one arrives.</summary>
+    Private Shared Sub RightClick(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer)
+        Dim cell As Rectangle = grid.GetCellDisplayRectangle(column, row, False)
+        Dim at As New IntPtr((cell.Y + 5) << 16 Or (cell.X + 5))
+        Dim wndProc = grid.GetType().GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        wndProc.Invoke(grid, {Message.Create(grid.Handle, &H204, New IntPtr(2), at)})
+        wndProc.Invoke(grid, {Message.Create(grid.Handle, &H205, IntPtr.Zero, at)})
+    End Sub
+
     Private Shared Function SavedList(ByVal table As String, ByVal column As String) As String()
         Return ReadXMLFile(table & ".xml").Tables(table).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(column))).ToArray()
     End Function
@@ -181,13 +190,14 @@ Public Class IndexFilesTests
         Dim d As String = MakeTree()
         WriteLists({d, Path.Combine(d, "sub")}, {"*.a", "*.b", "*.c"})
         FromMain(Sub(f)
-                     f.DGrid1.CurrentCell = f.DGrid1.Rows(0).Cells(0)
+                     ' The first folder is current at the start, so Mono starts editing it on the click.
+                     RightClick(f.DGrid1, 0, 0)
                      f.cmsFoldersRemoveFolder.PerformClick()
                      f.FBD1.SelectedPath = Folder
                      Using OnDialog(Of Form)(Sub(browser) browser.DialogResult = DialogResult.OK, "Browse For Folder")
                          f.btnAddPath.PerformClick()
                      End Using
-                     f.DGrid2.CurrentCell = f.DGrid2.Rows(1).Cells("Description")
+                     RightClick(f.DGrid2, 1, 0)
                      f.cmsFiltersRemoveFilter.PerformClick()
                      Using OnDialog(Of frmNewFilter)(Sub(n)
                                                          n.cboFilter.Text = "d"
