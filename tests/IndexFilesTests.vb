@@ -56,6 +56,24 @@ Public Class IndexFilesTests
         wndProc.Invoke(grid, {Message.Create(grid.Handle, &H205, IntPtr.Zero, at)})
     End Sub
 
+    ''' <summary>Picks the folder in the folder browser that "Select (add) folder" opens, and OK.</summary>
+    Private Shared Sub AddFolder(ByVal f As frmIndexFiles, ByVal picked As String)
+        f.FBD1.SelectedPath = picked
+        Using OnDialog(Of Form)(Sub(browser) browser.DialogResult = DialogResult.OK, "Browse For Folder")
+            f.btnAddPath.PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>Types the filter in the dialog that "Create filter" opens, and adds it.</summary>
+    Private Shared Sub AddFilter(ByVal f As frmIndexFiles, ByVal typed As String)
+        Using OnDialog(Of frmNewFilter)(Sub(n)
+                                            n.cboFilter.Text = typed
+                                            n.TSbtnAdd.PerformClick()
+                                        End Sub)
+            f.btnAddFilter.PerformClick()
+        End Using
+    End Sub
+
     Private Shared Function SavedList(ByVal table As String, ByVal column As String) As String()
         Return ReadXMLFile(table & ".xml").Tables(table).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(column))).ToArray()
     End Function
@@ -128,16 +146,8 @@ Public Class IndexFilesTests
                                           b.btnOK.PerformClick()
                                       End Sub)
             FromMain(Sub(f)
-                         f.FBD1.SelectedPath = d
-                         Using OnDialog(Of Form)(Sub(browser) browser.DialogResult = DialogResult.OK, "Browse For Folder")
-                             f.btnAddPath.PerformClick()
-                         End Using
-                         Using OnDialog(Of frmNewFilter)(Sub(n)
-                                                             n.cboFilter.Text = ".txt"
-                                                             n.TSbtnAdd.PerformClick()
-                                                         End Sub)
-                             f.btnAddFilter.PerformClick()
-                         End Using
+                         AddFolder(f, d)
+                         AddFilter(f, ".txt")
                      End Sub)
         End Using
         Assert.Equal({"Folder already on the list!", "Filter already on the list!"}, said)
@@ -149,12 +159,7 @@ Public Class IndexFilesTests
         Dim reopened As String = Nothing
         Using OnDialog(Of frmcMsgBox)(Sub(b) b.btnOK.PerformClick())
             FromMain(Sub(f)
-                         Using OnDialog(Of frmNewFilter)(Sub(n)
-                                                             n.cboFilter.Text = "txt"
-                                                             n.TSbtnAdd.PerformClick()
-                                                         End Sub)
-                             f.btnAddFilter.PerformClick()
-                         End Using
+                         AddFilter(f, "txt")
                          Using OnDialog(Of frmNewFilter)(Sub(n)
                                                              reopened = n.cboFilter.Text
                                                              n.cboFilter.Text = "png"
@@ -193,18 +198,10 @@ Public Class IndexFilesTests
                      ' The first folder is current at the start, so Mono starts editing it on the click.
                      RightClick(f.DGrid1, 0, 0)
                      f.cmsFoldersRemoveFolder.PerformClick()
-                     f.FBD1.SelectedPath = Folder
-                     Using OnDialog(Of Form)(Sub(browser) browser.DialogResult = DialogResult.OK, "Browse For Folder")
-                         f.btnAddPath.PerformClick()
-                     End Using
+                     AddFolder(f, Folder)
                      RightClick(f.DGrid2, 1, 0)
                      f.cmsFiltersRemoveFilter.PerformClick()
-                     Using OnDialog(Of frmNewFilter)(Sub(n)
-                                                         n.cboFilter.Text = "d"
-                                                         n.TSbtnAdd.PerformClick()
-                                                     End Sub)
-                         f.btnAddFilter.PerformClick()
-                     End Using
+                     AddFilter(f, "d")
                  End Sub)
         Assert.Equal({Path.Combine(d, "sub"), Folder}, SavedList("SIDirs", "FullPath"))
         Assert.Equal({"*.a", "*.c", "*.d"}, SavedList("SIFilters", "Filter"))
